@@ -185,7 +185,7 @@ Public Shared Sub keybd_event( _
     Public Shared Function getDirName(Optional ByVal sFolder As String = "") As String
         Dim sFullLoc As String
         Dim sFullPath As String
-        sFullPath = Assembly.GetExecutingAssembly.GetName.CodeBase
+        sFullPath = New Uri(Assembly.GetExecutingAssembly.GetName.CodeBase).LocalPath
         sFullLoc = Path.GetDirectoryName(sFullPath)
         sFullLoc = Path.Combine(sFullLoc, sFolder)
         Return sFullLoc
@@ -193,7 +193,7 @@ Public Shared Sub keybd_event( _
     Public Shared Function getExeFullLoc(ByVal sExeName As String, Optional ByVal sFolder As String = "") As String
         Dim sFullLoc As String
         Dim sFullPath As String
-        sFullPath = Assembly.GetExecutingAssembly.GetName.CodeBase
+        sFullPath = New Uri(Assembly.GetExecutingAssembly.GetName.CodeBase).LocalPath
         sFullLoc = _
             Path.Combine( _
                 Path.Combine(Path.GetDirectoryName(sFullPath), _

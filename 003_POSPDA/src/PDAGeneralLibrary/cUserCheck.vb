@@ -245,7 +245,7 @@ Public Class cUserCheck
         Try
             Dim ourReply As PDAMainSvc.LoginResult = m_PDAMainSvc.PerformAction(PDABase.cExtraFunctions.GetDeviceID(), "")
 
-            If ourReply = PDAMainSvc.LoginResult.IsLoggedIn Then 'LoggedIn..
+            If ourReply = PDAMainSvc.LoginResult.OK Then 'LoggedIn..
 
                 Return ServerCommsResult.LoggedIn
 
