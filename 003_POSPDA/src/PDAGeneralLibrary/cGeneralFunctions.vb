@@ -149,9 +149,9 @@ Public Class cGeneralFunctions
 
         ' The directory is checked before the file, so a missing folder reports
         ' DIRECTORY_NOT_FOUND.
-        If Not IO.Directory.Exists(IO.Path.GetDirectoryName(POSPDA.PDABase.cExtraFunctions.getExeFullLoc(sFileName, ""))) Then
+        If Not IO.Directory.Exists(IO.Path.GetDirectoryName(POSPDA.PDABase.cExtraFunctions.getExeFullLoc(psFileName.Trim(), ""))) Then
             eResult = RunProcessErrors.DIRECTORY_NOT_FOUND
-        ElseIf Not IO.File.Exists(POSPDA.PDABase.cExtraFunctions.getExeFullLoc(sFileName, "")) Then
+        ElseIf Not IO.File.Exists(POSPDA.PDABase.cExtraFunctions.getExeFullLoc(psFileName.Trim(), "")) Then
             eResult = RunProcessErrors.FILE_NOT_FOUND
         Else
             CheckRunningProcesses()
@@ -160,7 +160,7 @@ Public Class cGeneralFunctions
             KillProcess(sFileName)
             Try
                 Dim proc As New Process()
-                proc.StartInfo.FileName = POSPDA.PDABase.cExtraFunctions.getExeFullLoc(sFileName, "")
+                proc.StartInfo.FileName = POSPDA.PDABase.cExtraFunctions.getExeFullLoc(psFileName.Trim(), "")
                 proc.StartInfo.UseShellExecute = True
                 proc.StartInfo.Arguments = psArguments
                 proc.Start()
