@@ -13,6 +13,7 @@ Public Class frmMsgBoxYesNo
         btnOK.Text = "Yes"
         btnOK.DialogResult = DialogResult.Yes
         btnOK.Location = New Point(10, btnOK.Top)
+        btnNo.Name = "btnNo"
         btnNo.Text = "No"
         btnNo.DialogResult = DialogResult.No
         btnNo.Bounds = New Rectangle(110, btnOK.Top, btnOK.Width, btnOK.Height)
