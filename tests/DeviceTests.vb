@@ -2,6 +2,7 @@
 ''' The device's jobs, through the stand-ins of stubs/: the device id and the WiFi readings.
 ''' </summary>
 Public Class DeviceTests
+    Inherits UITest
 
     <Fact>
     Public Sub GetDeviceID_IsBuiltFromThisMachinesId()
@@ -14,6 +15,7 @@ Public Class DeviceTests
 End Class
 
 Public Class KeyPressTests
+    Inherits UITest
 
     <Fact>
     Public Sub SimulateKeyPress_TypesIntoTheFocusedTextBox()
@@ -36,6 +38,7 @@ End Class
 ''' cNetworking over the OpenNETCF stand-in, which reads the radio from the file OPENNETCF_WIRELESS names.
 ''' </summary>
 Public Class NetworkingTests
+    Inherits UITest
 
     Public Shared Sub SetWireless(ByVal psLines As String)
         Dim sFile As String = Path.Combine(Path.GetTempPath(), "pospda-wireless")

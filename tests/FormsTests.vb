@@ -27,6 +27,7 @@ End Class
 ''' frmBase and the dialogs it opens, under Mono in the virtual display.
 ''' </summary>
 Public Class FrmBaseTests
+    Inherits UITest
 
     Private Shared Sub SetBattery(ByVal piPercent As Integer)
         Dim sFile As String = Path.Combine(Path.GetTempPath(), "pospda-battery")

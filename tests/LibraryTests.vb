@@ -2,6 +2,7 @@
 ''' The dialogs and helpers of PDAGeneralLibrary that need no server.
 ''' </summary>
 Public Class DialogTests
+    Inherits UITest
 
     <Fact>
     Public Sub ShowYesNo_ShowsTitleAndMessage_AndGivesTheAnswer()
@@ -61,6 +62,7 @@ Public Class DialogTests
 End Class
 
 Public Class GeneralFunctionsTests
+    Inherits UITest
 
     <Fact>
     Public Sub RunProgram_StartsTracksAndKillsARealProcess()
@@ -101,6 +103,7 @@ Public Class GeneralFunctionsTests
 End Class
 
 Public Class FormFunctionsTests
+    Inherits UITest
 
     Private Shared Function Press(ByVal pFilter As Action(Of KeyPressEventArgs), ByVal pcKey As Char) As Boolean
         Dim e As New KeyPressEventArgs(pcKey)

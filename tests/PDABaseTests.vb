@@ -2,6 +2,7 @@
 ''' PDABase's jobs that need neither the server nor the device.
 ''' </summary>
 Public Class PDABaseTests
+    Inherits UITest
 
     <Fact>
     Public Sub Conversions_GiveTheValueOrTheDefault()

@@ -47,6 +47,7 @@ Public Module Server
 End Module
 
 Public Class PDABaseServerTests
+    Inherits UITest
 
     <Fact>
     Public Sub CheckServerComms_AndServerName_SeeWhetherTheServerAnswers()
@@ -121,6 +122,7 @@ Public Class PDABaseServerTests
 End Class
 
 Public Class UserCheckTests
+    Inherits UITest
 
     <Fact>
     Public Sub LoggedOutDevice_GetsTheLoginDialog_WhichRefusesABadIdThenLogsIn()

@@ -3,6 +3,18 @@
 ''' </summary>
 Public Module UI
 
+    Private m_lstPending As New List(Of Timer)
+
+    ''' <summary>
+    ''' Drops the actions that no dialog took, so that none acts in a later test.
+    ''' </summary>
+    Public Sub StopPending()
+        For Each oTimer As Timer In m_lstPending
+            oTimer.Stop()
+        Next
+        m_lstPending.Clear()
+    End Sub
+
     Public Sub Pump(Optional ByVal piMilliseconds As Integer = 200)
         Dim dtEnd As DateTime = DateTime.Now.AddMilliseconds(piMilliseconds)
         Do
@@ -17,6 +29,7 @@ Public Module UI
     ''' </summary>
     Public Function WhenShown(Of T As Form)(ByVal pAction As Action(Of T)) As Timer
         Dim oTimer As New Timer With {.Interval = 100}
+        m_lstPending.Add(oTimer)
         AddHandler oTimer.Tick, Sub()
                                     For Each oForm As Form In Application.OpenForms
                                         If TypeOf oForm Is T AndAlso oForm.Visible Then
@@ -38,3 +51,15 @@ Public Module UI
     End Function
 
 End Module
+
+''' <summary>
+''' Every test that answers dialogs starts with none of an earlier test's answers pending.
+''' </summary>
+Public MustInherit Class UITest
+    Implements IDisposable
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        UI.StopPending()
+    End Sub
+
+End Class
