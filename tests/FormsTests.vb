@@ -84,6 +84,23 @@ Public Class FrmBaseTests
     End Sub
 
     <Fact>
+    Public Sub Close_WithAUserLoggedIn_LogsTheDeviceOut_AndKeyboardToggles()
+        Server.LogIn()
+        Dim oCheck As New cUserCheck("Test", Nothing)
+        Assert.True(cUserCheck.LoggedIn)
+        Dim oForm As New TestForm
+        oForm.Show()
+        UI.Pump()
+        UI.Find(Of Button)(oForm, "btnKeyboard").PerformClick()
+        UI.Find(Of Button)(oForm, "btnKeyboard").PerformClick()
+        UI.Find(Of Button)(oForm, "btnClose").PerformClick()
+        UI.Pump()
+        Assert.True(oForm.IsDisposed)
+        Assert.False(cUserCheck.LoggedIn)
+        Assert.Equal(PDAMainSvc.LoginResult.NOT_LOGGED_IN, Server.Service().PerformAction(cExtraFunctions.GetDeviceID(), ""))
+    End Sub
+
+    <Fact>
     Public Sub SettingsButton_SavesTheSettings_ThenCallsPostChangeSettings()
         Dim oSettings As New cReadWriteSettings
         Using oForm As New TestForm
