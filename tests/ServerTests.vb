@@ -30,6 +30,19 @@ Public Module Server
         End Try
     End Sub
 
+    ''' <summary>
+    ''' Runs pAction with the server down until frmNoConnection shows, which brings it back up.
+    ''' </summary>
+    Public Sub DownUntilNoConnection(ByVal pAction As Action)
+        Dim bShown As Boolean = False
+        UI.WhenShown(Of frmNoConnection)(Sub(f)
+                                             bShown = True
+                                             BackUp()
+                                         End Sub)
+        WhileDown(pAction)
+        Assert.True(bShown)
+    End Sub
+
     Public Sub BackUp()
         Call New cReadWriteSettings().writeSetting("SERVER", "COMPUTERNAME", "localhost")
     End Sub
@@ -171,18 +184,12 @@ Public Class UserCheckTests
     <Fact>
     Public Sub ServerDown_ShowsNoConnection_WhoseCountdownReconnects()
         Server.LogIn()
-        Dim bShown As Boolean = False
-        UI.WhenShown(Of frmNoConnection)(Sub(f)
-                                             bShown = True
-                                             Server.BackUp()
-                                         End Sub)
         UI.WhenShown(Of frmMsgBoxYesNo)(Sub(f) UI.Find(Of Button)(f, "btnOK").PerformClick())
-        Server.WhileDown(Sub()
-                             Dim oCheck As New cUserCheck("Test", Nothing)
-                             Assert.True(bShown)
-                             Assert.False(oCheck.CheckIfExit)
-                             Assert.True(cUserCheck.LoggedIn)
-                         End Sub)
+        Server.DownUntilNoConnection(Sub()
+            Dim oCheck As New cUserCheck("Test", Nothing)
+            Assert.False(oCheck.CheckIfExit)
+            Assert.True(cUserCheck.LoggedIn)
+        End Sub)
     End Sub
 
 End Class

@@ -72,16 +72,10 @@ Public Class WrapperTests
     <Fact>
     Public Sub ServerDown_LeadsAfterTheRetriesToNoConnection_ThenToTheWrappersException()
         Server.LogIn()
-        Dim bShown As Boolean = False
-        UI.WhenShown(Of frmNoConnection)(Sub(f)
-                                             bShown = True
-                                             Server.BackUp()
-                                         End Sub)
-        Server.WhileDown(Sub()
-                             Dim ex As Exception = Assert.ThrowsAny(Of Exception)(Sub() Send(Of Object)(New PDAInvoiceCheckOffSvc.cScanItemRequest))
-                             Assert.True(bShown)
-                             Assert.Equal("Unexpected Connection Error Occured", ex.Message)
-                         End Sub)
+        Server.DownUntilNoConnection(Sub()
+            Dim ex As Exception = Assert.ThrowsAny(Of Exception)(Sub() Send(Of Object)(New PDAInvoiceCheckOffSvc.cScanItemRequest))
+            Assert.Equal("Unexpected Connection Error Occured", ex.Message)
+        End Sub)
     End Sub
 
     <Fact>
