@@ -5,6 +5,8 @@
 Public Module Program
 
     Sub Main()
+        ' As on the device, an unhandled exception reaches frmBase's handler, which shows frmException.
+        Application.SetUnhandledExceptionMode(UnhandledExceptionMode.ThrowException)
         Application.Run(New frmStocktakes)
     End Sub
 
