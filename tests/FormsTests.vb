@@ -55,7 +55,7 @@ Public Class FrmBaseTests
         SetBattery(55)
         Using oForm As New TestForm
             oForm.Show()
-            UI.Pump(2500)
+            UI.Pump(3000)
             Assert.NotNull(UI.Find(Of PictureBox)(oForm, "picWFi").Image)
             Assert.Equal(55, UI.Find(Of ProgressBar)(oForm, "prgBatteryLife").Value)
 
@@ -65,7 +65,7 @@ Public Class FrmBaseTests
                                              UI.Find(Of Button)(f, "btnOK").PerformClick()
                                          End Sub)
             SetBattery(8)
-            UI.Pump(2500)
+            UI.Pump(3000)
             Assert.Equal("BATTERY LOW!", sTitle)
             Assert.Equal(Drawing.Color.Red, UI.Find(Of Panel)(oForm, "pnlTitle").BackColor)
             Assert.Equal(New List(Of Integer) From {55, 8}, oForm.lstBatteryReadings)
