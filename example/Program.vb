@@ -7,7 +7,12 @@ Public Module Program
     Sub Main()
         ' As on the device, an unhandled exception reaches frmBase's handler, which shows frmException.
         Application.SetUnhandledExceptionMode(UnhandledExceptionMode.ThrowException)
-        Application.Run(New frmStocktakes)
+        Dim frmStart As New frmStocktakes
+        Try
+            Application.Run(frmStart)
+        Catch ex As ObjectDisposedException When frmStart.IsDisposed
+            ' The form closed itself while loading (the user left the login): the program ends.
+        End Try
     End Sub
 
 End Module

@@ -175,6 +175,13 @@ Public Class UserCheckTests
     End Sub
 
     <Fact>
+    Public Sub ExampleProgram_EndsWhenTheLoginIsLeftWhileItLoads()
+        Server.LogOut()
+        UI.WhenShown(Of frmUserLogin)(Sub(f) UI.Find(Of Button)(f, "btnExit").PerformClick())
+        PDAExample.Program.Main()
+    End Sub
+
+    <Fact>
     Public Sub LocationDetail_NamesTheStore()
         Dim oLocation As PDAMainSvc.cLocationDetail = New cUserCheck("Test", Nothing, False).LocationDetail()
         Assert.Equal(1, oLocation.iLocationID)
