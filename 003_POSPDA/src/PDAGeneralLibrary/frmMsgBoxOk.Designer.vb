@@ -53,7 +53,7 @@ Partial Class frmMsgBoxOk
         Me.Controls.Add(Me.btnOK)
         Me.Controls.Add(Me.txtMessage)
         Me.Controls.Add(Me.lblTitle)
-        Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedDialog
+        Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.None
         Me.Name = "frmMsgBoxOk"
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
         Me.TopMost = True
