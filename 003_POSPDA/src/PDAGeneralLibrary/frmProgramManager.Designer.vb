@@ -68,6 +68,7 @@ Partial Class frmProgramManager
         'Panel1
         '
         Me.Panel1.BackColor = System.Drawing.Color.Wheat
+        Me.Panel1.Font = New System.Drawing.Font("Tahoma", 8.0!, System.Drawing.FontStyle.Bold)
         Me.Panel1.Controls.Add(Me.chkMinMaxProgram)
         Me.Panel1.Controls.Add(Me.chkStockSpotProgram)
         Me.Panel1.Controls.Add(Me.chkOrderCheckOffProgram)
