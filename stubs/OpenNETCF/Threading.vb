@@ -1,5 +1,6 @@
-' Stand-in for OpenNETCF.Threading.Semaphore and OpenNETCF.Media.SystemSounds, handing on to
-' System.Threading.Semaphore and System.Media.SystemSounds.
+' Stand-in for OpenNETCF.Threading.Semaphore, handing on to System.Threading.Semaphore, and for
+' OpenNETCF.Media.SystemSounds, whose sounds stand in for the device's speaker: the terminal's bell,
+' written straight to it (Mono's Console.Beep would first clear the terminal).
 Namespace Threading
 
     Public Class Semaphore
@@ -26,14 +27,8 @@ Namespace Media
 
     Public Class SystemSound
 
-        Private m_Sound As System.Media.SystemSound
-
-        Friend Sub New(ByVal pSound As System.Media.SystemSound)
-            m_Sound = pSound
-        End Sub
-
         Public Sub Play()
-            m_Sound.Play()
+            If Not Console.IsOutputRedirected Then Console.Write(ChrW(7))
         End Sub
 
     End Class
@@ -42,13 +37,13 @@ Namespace Media
 
         Public Shared ReadOnly Property Exclamation() As SystemSound
             Get
-                Return New SystemSound(System.Media.SystemSounds.Exclamation)
+                Return New SystemSound()
             End Get
         End Property
 
         Public Shared ReadOnly Property Asterisk() As SystemSound
             Get
-                Return New SystemSound(System.Media.SystemSounds.Asterisk)
+                Return New SystemSound()
             End Get
         End Property
 
