@@ -113,6 +113,8 @@ Public Class PDABaseServerTests
             Assert.Equal(cExtraFunctions.TransferErrors.TRANSFER_FAILED_MD5, oFunctions.UpdateFile("upd_bad.txt"))
             Assert.False(File.Exists(cExtraFunctions.getExeFullLoc("upd_bad.txt")))
             Assert.Equal(cExtraFunctions.TransferErrors.TRANSFER_FAILED_ON_SERVER, oFunctions.UpdateFile("upd_missing.txt"))
+            Dim oFiles As Process = Process.Start(New ProcessStartInfo("ls", "-l /proc/" & Process.GetCurrentProcess().Id & "/fd") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+            Assert.DoesNotContain("TMP_upd_missing.txt", oFiles.StandardOutput.ReadToEnd())
         Finally
             For Each sName As String In New String() {"upd_same.txt", "upd_changed.txt", "upd_bad.txt", "upd_bad.txt.md5"}
                 File.Delete(Path.Combine(sUpdates, sName))

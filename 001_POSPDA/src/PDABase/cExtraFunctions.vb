@@ -347,6 +347,7 @@ Public Shared Sub keybd_event( _
             Return TransferErrors.TRANSFER_FAILED_UNKNOWN_ERROR
         End If
         Dim sTempFile As String = "TMP_" & sFilename
+        Dim opStream As FileStream = Nothing
         Try
 
             Dim FileContents As PDAMainSvc.FileTransferSerializable
@@ -354,7 +355,6 @@ Public Shared Sub keybd_event( _
             Dim stream As New MemoryStream
             Dim byteArray As Byte()
 
-            Dim opStream As FileStream
             opStream = New FileStream(getExeFullLoc(sTempFile), FileMode.Create, FileAccess.ReadWrite)
 
             FileContents = m_PDAMainSvc.GetFile(sFilename)
@@ -388,6 +388,7 @@ Public Shared Sub keybd_event( _
             Return TransferErrors.TRANSFER_FAILED_UNKNOWN_ERROR
         Finally
             Try
+                If opStream IsNot Nothing Then opStream.Close()
                 If File.Exists(getExeFullLoc(sTempFile)) Then File.Delete(getExeFullLoc(sTempFile))
             Catch ex As Exception
             End Try
