@@ -187,7 +187,7 @@ Public Class CustomButton
 
         If Focused Then
             g.FillRectangle(SBrushBeezer, 0, 0, Width, Height)
-            g.DrawRectangle(New Pen(Color.Red), 0, 0, Width - 1, Height - 1)
+            g.DrawRectangle(Pens.Red, 0, 0, Width - 1, Height - 1)
         Else
             g.FillRectangle(SBrushBeezer, 0, 0, Width, Height)
             g.DrawRectangle(pnBeezer, 0, 0, Width - 1, Height - 1)
@@ -255,6 +255,14 @@ Public Class CustomButton
             g.DrawString(sNum, fNewFont, SBrushOff, fNUMx, fNUMy)
         End If
 
+        SBrushBeezer.Dispose()
+        SBrushBody.Dispose()
+        SBrushLed.Dispose()
+        SBrushOff.Dispose()
+        pnBeezer.Dispose()
+        pnBody.Dispose()
+        fNewFont.Dispose()
+        SF.Dispose()
     End Sub
 
     ''' <summary>
