@@ -75,12 +75,16 @@ Public Class FrmBaseTests
 
     <Fact>
     Public Sub Close_WithNoUserLoggedIn_ClosesTheForm()
+        Dim oHandlers As Reflection.FieldInfo = GetType(AppDomain).GetField("UnhandledException", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        Dim oBefore As [Delegate] = CType(oHandlers.GetValue(AppDomain.CurrentDomain), [Delegate])
         Dim oForm As New TestForm
         oForm.Show()
         UI.Pump()
         UI.Find(Of Button)(oForm, "btnClose").PerformClick()
         UI.Pump()
         Assert.True(oForm.IsDisposed)
+        ' The closed form no longer handles the program's unhandled exceptions.
+        Assert.Equal(oBefore, oHandlers.GetValue(AppDomain.CurrentDomain))
     End Sub
 
     <Fact>

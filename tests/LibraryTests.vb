@@ -82,6 +82,10 @@ Public Class GeneralFunctionsTests
 
         cGeneralFunctions.RunProgram("Sleeper.sh")
         iId = oFunctions.RunningProcesses("SLEEPER.SH").ProcessId
+        ' Running it again ends the tracked copy and tracks the new one.
+        cGeneralFunctions.RunProgram("Sleeper.sh")
+        Assert.NotEqual(iId, oFunctions.RunningProcesses("SLEEPER.SH").ProcessId)
+        Assert.False(Process.GetProcessById(oFunctions.RunningProcesses("SLEEPER.SH").ProcessId).HasExited)
         Assert.Equal(cGeneralFunctions.RunProcessErrors.OK, cGeneralFunctions.KillAllProcesses())
         cGeneralFunctions.CheckRunningProcesses()
         Assert.Empty(oFunctions.RunningProcesses)

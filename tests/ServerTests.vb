@@ -141,7 +141,7 @@ Public Class UserCheckTests
 
     <Fact>
     Public Sub LoggedOutDevice_GetsTheLoginDialog_WhichRefusesABadIdThenLogsIn()
-        Server.LogOut()
+        Call New cUserCheck("", Nothing, False).LogOut()
         Dim lstMessages As New List(Of String)
         UI.WhenShown(Of frmUserLogin)(Sub(f)
                                           Dim oBox As TextBox = UI.Find(Of TextBox)(f, "txtEmployeeID")
@@ -157,6 +157,7 @@ Public Class UserCheckTests
                                       End Sub)
         Dim oCheck As New cUserCheck("Test", Nothing)
         Assert.False(oCheck.CheckIfExit)
+        Assert.True(cUserCheck.LoggedIn)
         Assert.Equal(5, oCheck.CSPSecuirtyLevel)
         Assert.Equal(2, lstMessages.Count)
         Assert.Contains("Employee ID", lstMessages(0))
@@ -164,6 +165,7 @@ Public Class UserCheckTests
 
         Dim oAgain As New cUserCheck("Test", Nothing)
         Assert.True(cUserCheck.LoggedIn)
+        Assert.Equal(5, oAgain.CSPSecuirtyLevel)
         oAgain.LogOut()
         Assert.False(cUserCheck.LoggedIn)
         Assert.Equal(PDAMainSvc.LoginResult.NOT_LOGGED_IN, Server.Service().PerformAction(cExtraFunctions.GetDeviceID(), ""))

@@ -46,6 +46,16 @@ Public Class WrapperTests
         Server.AnswerLogin("1001")
         Dim oList = Send(Of PDAStockSpotSvc.cListStockSpotResponse)(New PDAStockSpotSvc.cListStockSpotRequest)
         Assert.True(oList.bLoggedIn)
+
+        ' Leaving the login ends the program: the request is not sent again.
+        Server.LogOut()
+        Dim oLeave As Action(Of frmUserLogin) = Nothing
+        oLeave = Sub(f)
+                     UI.Find(Of Button)(f, "btnExit").PerformClick()
+                     UI.WhenShown(oLeave)
+                 End Sub
+        UI.WhenShown(oLeave)
+        Assert.False(Send(Of PDAStockSpotSvc.cListStockSpotResponse)(New PDAStockSpotSvc.cListStockSpotRequest).bLoggedIn)
     End Sub
 
     <Fact>
@@ -70,11 +80,10 @@ Public Class WrapperTests
     End Sub
 
     <Fact>
-    Public Sub ServerDown_LeadsAfterTheRetriesToNoConnection_ThenToTheWrappersException()
+    Public Sub ServerDown_LeadsAfterTheRetriesToNoConnection_WhoseReconnectSendsTheRequestAgain()
         Server.LogIn()
         Server.DownUntilNoConnection(Sub()
-            Dim ex As Exception = Assert.ThrowsAny(Of Exception)(Sub() Send(Of Object)(New PDAInvoiceCheckOffSvc.cScanItemRequest))
-            Assert.Equal("Unexpected Connection Error Occured", ex.Message)
+            Assert.True(Send(Of PDAInvoiceCheckOffSvc.cScanItemResponse)(New PDAInvoiceCheckOffSvc.cScanItemRequest).bLoggedIn)
         End Sub)
     End Sub
 

@@ -8,18 +8,20 @@ Public Class MessageBoxes
     ''' </summary>
     Public Shared Function ShowOk(ByVal psMessage As String, Optional ByVal psTitle As String = "", _
                                   Optional ByVal pTextAlignment As HorizontalAlignment = HorizontalAlignment.Center) As DialogResult
-        Dim frmMessage As New frmMsgBoxOk(psMessage, psTitle, pTextAlignment)
-        ' ShowDialog blocks until the form closes, so the result read next is the button that
-        ' closed it.
-        frmMessage.ShowDialog()
-        Return frmMessage.DialogResult
+        Using frmMessage As New frmMsgBoxOk(psMessage, psTitle, pTextAlignment)
+            ' ShowDialog blocks until the form closes, so the result read next is the button that
+            ' closed it.
+            frmMessage.ShowDialog()
+            Return frmMessage.DialogResult
+        End Using
     End Function
 
     Public Shared Function ShowYesNo(ByVal psMessage As String, Optional ByVal psTitle As String = "", _
                                      Optional ByVal pTextAlignment As HorizontalAlignment = HorizontalAlignment.Center) As DialogResult
-        Dim frmQuestion As New frmMsgBoxYesNo(psMessage, psTitle, pTextAlignment)
-        frmQuestion.ShowDialog()
-        Return frmQuestion.DialogResult
+        Using frmQuestion As New frmMsgBoxYesNo(psMessage, psTitle, pTextAlignment)
+            frmQuestion.ShowDialog()
+            Return frmQuestion.DialogResult
+        End Using
     End Function
 
 End Class

@@ -107,11 +107,11 @@ Public Class WebReferenceWrapper
             ' Every path out of the Try, normal or exception, releases the semaphore exactly once.
             mainSema.WaitOne()
 
-            ' The outer loop repeats while the no-connection dialog reports that the server is
-            ' still unreachable.
+            ' The outer loop sends the request again each time the no-connection dialog closes.
             Do
                 'read the server name in case it has changed
                 m_sServerName = m_Settings.readSetting("SERVER", "COMPUTERNAME")
+                bcontinue = True
 
 
                 Do
@@ -127,8 +127,8 @@ Public Class WebReferenceWrapper
                         ' which ends in the final exception.
                         If oType.Namespace.Trim.ToUpper.EndsWith((GetType(POSPDA.PDAInvoiceCheckOffSvc.cBaseRequestClass)).Namespace.Trim.ToUpper) Then 'PDAInvoiceCheckOff Mobile Webservice
                             ' This loop resends the same request until the server reports the user
-                            ' as logged in. After each login prompt the request is sent again
-                            ' rather than dropped.
+                            ' as logged in, or no response comes back. After each login prompt the
+                            ' request is sent again rather than dropped, unless the user chose exit.
                             Do
                                 Cursor.Current = Cursors.WaitCursor
                                 Dim oSvc As New POSPDA.PDAInvoiceCheckOffSvc.InvoiceCheckOffService
@@ -199,20 +199,22 @@ Public Class WebReferenceWrapper
                                         oUserCheck.CheckUserLoggedIn()
                                         pRefForm.Refresh()
                                         pRefForm.Focus()
-                                        ' The user chose to exit from the login check.
+                                        ' The user chose to exit from the login check: the request
+                                        ' is not sent again, and the response goes to the caller.
                                         If oUserCheck.CheckIfExit = True Then
                                             oSvc.Dispose()
                                             oSvc = Nothing
                                             Application.Exit()
+                                            Exit Do
                                         End If
                                     End If
-                                    ' This runs for every response, logged in or not, so every
-                                    ' response moves the version-check counter forward.
+                                    ' This runs for every response, logged in or not, unless the
+                                    ' user chose exit, so it moves the version-check counter forward.
                                     CheckVersion(oBaseResponce.iVersion)
                                 End If
                                 oSvc.Dispose()
                                 oSvc = Nothing
-                            Loop Until bLoggedIn = True
+                            Loop Until bLoggedIn = True Or oRet Is Nothing
                         ElseIf oType.Namespace.Trim.ToUpper.EndsWith((GetType(POSPDA.PDAItemListSvc.cBaseRequestClass)).Namespace.Trim.ToUpper) Then 'PDAItemList MobileWebservice
                             ' This follows the same send, login and version steps as the invoice
                             ' check-off branch, for the item-list service.
@@ -266,13 +268,14 @@ Public Class WebReferenceWrapper
                                             oSvc.Dispose()
                                             oSvc = Nothing
                                             Application.Exit()
+                                            Exit Do
                                         End If
                                     End If
                                     CheckVersion(oBaseResponce.iVersion)
                                 End If
                                 oSvc.Dispose()
                                 oSvc = Nothing
-                            Loop Until bLoggedIn = True
+                            Loop Until bLoggedIn = True Or oRet Is Nothing
                         ElseIf oType.Namespace.Trim.ToUpper.EndsWith((GetType(POSPDA.PDAOrderCheckOffSvc.cBaseRequestClass)).Namespace.Trim.ToUpper) Then 'PDAOrderCheckOff MobileWebservice
                             ' This follows the same send, login and version steps as the invoice
                             ' check-off branch, for the order check-off service.
@@ -318,13 +321,14 @@ Public Class WebReferenceWrapper
                                             oSvc.Dispose()
                                             oSvc = Nothing
                                             Application.Exit()
+                                            Exit Do
                                         End If
                                     End If
                                     CheckVersion(oBaseResponce.iVersion)
                                 End If
                                 oSvc.Dispose()
                                 oSvc = Nothing
-                            Loop Until bLoggedIn = True
+                            Loop Until bLoggedIn = True Or oRet Is Nothing
                         ElseIf oType.Namespace.Trim.ToUpper.EndsWith((GetType(POSPDA.PDAPriceUpdateSvc.cBaseRequestClass)).Namespace.Trim.ToUpper) Then 'PDAPriceUpdate MobileWebservice
                             ' This follows the same send, login and version steps as the invoice
                             ' check-off branch, for the price-update service.
@@ -366,13 +370,14 @@ Public Class WebReferenceWrapper
                                             oSvc.Dispose()
                                             oSvc = Nothing
                                             Application.Exit()
+                                            Exit Do
                                         End If
                                     End If
                                     CheckVersion(oBaseResponce.iVersion)
                                 End If
                                 oSvc.Dispose()
                                 oSvc = Nothing
-                            Loop Until bLoggedIn = True
+                            Loop Until bLoggedIn = True Or oRet Is Nothing
                         ElseIf oType.Namespace.Trim.ToUpper.EndsWith((GetType(POSPDA.PDAStocktakeSvc.cBaseRequestClass)).Namespace.Trim.ToUpper) Then 'PDAStocktake MobileWebservice
                             ' This follows the same send, login and version steps as the invoice
                             ' check-off branch, for the stocktake service.
@@ -416,13 +421,14 @@ Public Class WebReferenceWrapper
                                             oSvc.Dispose()
                                             oSvc = Nothing
                                             Application.Exit()
+                                            Exit Do
                                         End If
                                     End If
                                     CheckVersion(oBaseResponce.iVersion)
                                 End If
                                 oSvc.Dispose()
                                 oSvc = Nothing
-                            Loop Until bLoggedIn = True
+                            Loop Until bLoggedIn = True Or oRet Is Nothing
                         ElseIf oType.Namespace.Trim.ToUpper.EndsWith((GetType(POSPDA.PDAStockSpotSvc.cBaseRequestClass)).Namespace.Trim.ToUpper) Then 'PDAStockSpot MobileWebservice
                             ' This follows the same send, login and version steps as the invoice
                             ' check-off branch, for the stock-spot service.
@@ -464,13 +470,14 @@ Public Class WebReferenceWrapper
                                             oSvc.Dispose()
                                             oSvc = Nothing
                                             Application.Exit()
+                                            Exit Do
                                         End If
                                     End If
                                     CheckVersion(oBaseResponce.iVersion)
                                 End If
                                 oSvc.Dispose()
                                 oSvc = Nothing
-                            Loop Until bLoggedIn = True
+                            Loop Until bLoggedIn = True Or oRet Is Nothing
                         ElseIf oType.Namespace.Trim.ToUpper.EndsWith((GetType(POSPDA.PDAMinMaxSvc.cBaseRequestClass)).Namespace.Trim.ToUpper) Then 'PDAMinMax MobileWebservice
                             ' This follows the same send, login and version steps as the invoice
                             ' check-off branch, for the min/max service.
@@ -510,13 +517,14 @@ Public Class WebReferenceWrapper
                                             oSvc.Dispose()
                                             oSvc = Nothing
                                             Application.Exit()
+                                            Exit Do
                                         End If
                                     End If
                                     CheckVersion(oBaseResponce.iVersion)
                                 End If
                                 oSvc.Dispose()
                                 oSvc = Nothing
-                            Loop Until bLoggedIn = True
+                            Loop Until bLoggedIn = True Or oRet Is Nothing
                         End If
                     Catch ex As System.Net.WebException
                         ' Network and socket failures do not throw to the caller. Once the limit
@@ -555,13 +563,11 @@ Public Class WebReferenceWrapper
 
                 ' This is reached only after a network or socket failure hits the retry limit.
                 If bcontinue = False Then
-                    ' The dialog is modal over the calling form. Its ServerConnected result
-                    ' decides whether the outer loop ends.
+                    ' The dialog is modal over the calling form. It closes when the server is
+                    ' reachable again or the user closes it; bcontinue stays False, so the outer
+                    ' loop sends the request again in a new pass.
                     Dim oNoconnection As New frmNoConnection(pRefForm)
                     oNoconnection.ShowDialog()
-                    If oNoconnection.ServerConnected = True Then
-                        bcontinue = True
-                    End If
                     pRefForm.Refresh()
                     pRefForm.Focus()
                 End If
@@ -570,8 +576,9 @@ Public Class WebReferenceWrapper
             ' is thrown without holding it.
             mainSema.Release()
         Catch ex As Exception
-            ' The semaphore is released before the exception passes to the caller, so a failed
-            ' call does not block later ones.
+            ' The semaphore is released and the cursor restored before the exception passes to
+            ' the caller, so a failed call does not block later ones.
+            Cursor.Current = Cursors.Default
             mainSema.Release()
             Throw ex
         End Try

@@ -64,6 +64,7 @@ Public Class cGeneralFunctions
                 Else
                     bRunning = True
                 End If
+                If proc IsNot Nothing Then proc.Dispose()
             Catch ex As Exception
                 bRunning = False
             End Try
@@ -119,13 +120,15 @@ Public Class cGeneralFunctions
                 Dim currentProcess As Process = Process.GetCurrentProcess()
                 ' The library's own process is never killed.
                 If iProcessId = currentProcess.Id Then
-                    eResult = RunProcessErrors.PROCESS_ALREADY_RUNNING
+                    eResult = RunProcessErrors.IS_CURRENT_PROCESS
                 Else
                     Dim proc As Process = Process.GetProcessById(iProcessId)
                     proc.Kill()
-                    ' Blocks until the process has exited. The entry stays until the next
-                    ' CheckRunningProcesses.
+                    ' Blocks until the process has exited, then drops its entry, so that a program
+                    ' run again under the name is tracked under its new id.
                     proc.WaitForExit()
+                    proc.Dispose()
+                    m_dctRunningProcesses.Remove(sFileName)
                     eResult = RunProcessErrors.OK
                 End If
             Catch ex As IO.FileNotFoundException
@@ -171,6 +174,7 @@ Public Class cGeneralFunctions
                     psInfo.WindowHandle = proc.MainWindowHandle
                     m_dctRunningProcesses.Add(sFileName, psInfo)
                 End If
+                proc.Dispose()
 
                 eResult = RunProcessErrors.OK
             Catch ex As IO.FileNotFoundException

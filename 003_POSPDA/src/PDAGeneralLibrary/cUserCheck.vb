@@ -112,6 +112,7 @@ Public Class cUserCheck
             If iReply = ServerCommsResult.LoggedIn Then
                 'User is logged in..
                 m_bLoggedIn = True
+                m_iCSPSecuirtyLevel = m_PDAMainSvc.GetUserSecurityLevel(m_sPDAID)
                 bContinue = False
             ElseIf iReply = ServerCommsResult.NotLoggedIn Then
                 'No user logged into the device so take in Emp.ID...
@@ -119,10 +120,12 @@ Public Class cUserCheck
                 fLogin.ShowDialog()
                 If fLogin.CheckIfExit = True Then
                     m_Exit = True
+                ElseIf fLogin.DialogResult = DialogResult.OK Then
+                    m_bLoggedIn = True
                 End If
 
-                ' The security level is set only on this path, even when the user chose to exit
-                ' the login dialog; on the LoggedIn path it keeps its previous value.
+                ' The security level is set on this path even when the user chose to exit the
+                ' login dialog.
                 m_iCSPSecuirtyLevel = m_PDAMainSvc.GetUserSecurityLevel(m_sPDAID)
 
                 bContinue = False

@@ -204,10 +204,6 @@ Public Class frmBase
         ' The designer text is "Title", so the default title is copied in here.
         Me.lblTitle.Text = m_sTitle
 
-        Dim currentAppDomain As AppDomain = AppDomain.CurrentDomain
-        ' Each form built adds its own handler to the app domain's UnhandledException event.
-        AddHandler currentAppDomain.UnhandledException, AddressOf ErrorHandler
-
         'Order and Add Bitmaps
         SetWiFiBitmaps()
     End Sub
@@ -232,7 +228,17 @@ Public Class frmBase
         MyBase.OnClosing(e)
     End Sub
 
+    Protected Overrides Sub OnClosed(ByVal e As EventArgs)
+        RemoveHandler AppDomain.CurrentDomain.UnhandledException, AddressOf ErrorHandler
+        MyBase.OnClosed(e)
+    End Sub
+
     Protected Overrides Sub OnLoad(ByVal e As EventArgs)
+        Dim currentAppDomain As AppDomain = AppDomain.CurrentDomain
+        ' Each form adds its own handler to the app domain's UnhandledException event while it
+        ' is loaded, and removes it when it closes; a dialog shown again loads again.
+        AddHandler currentAppDomain.UnhandledException, AddressOf ErrorHandler
+
         Me.WindowState = FormWindowState.Maximized
         Me.pnlLoading.Visible = True
 
@@ -322,7 +328,7 @@ Public Class frmBase
                 If (m_bCloseAllProgramsOnExit = True) Then
                     Dim eError As cGeneralFunctions.RunProcessErrors = cGeneralFunctions.KillAllProcesses()
                     If Not (eError = cGeneralFunctions.RunProcessErrors.OK) Then
-                        MessageBoxes.ShowOk("Error Occured", "Could not terminate all processes, please restart PDA", System.Windows.Forms.HorizontalAlignment.Center)
+                        MessageBoxes.ShowOk("Could not terminate all processes, please restart PDA", "Error Occured", System.Windows.Forms.HorizontalAlignment.Center)
                     End If
                 End If
                 LogOut()
@@ -433,7 +439,8 @@ Public Class frmBase
         End If
 
         ' At 10% or less the title bar turns red and the message box is shown. At 11 to 20% only
-        ' the title text turns red. For example, 15% gives red text and no message.
+        ' the title text turns red. For example, 15% gives red text and no message. Above 20%
+        ' the title bar takes its own colours again.
         If (piBatPercent <= 10) Then
             Me.pnlTitle.BackColor = Drawing.Color.Red
 
@@ -446,6 +453,8 @@ Public Class frmBase
             Me.lblTitle.ForeColor = Drawing.Color.Red
         Else
             m_bShownBatWarning = False
+            Me.pnlTitle.BackColor = Drawing.Color.SteelBlue
+            Me.lblTitle.ForeColor = Drawing.Color.White
         End If
 
     End Sub

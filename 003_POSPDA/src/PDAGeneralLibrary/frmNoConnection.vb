@@ -53,6 +53,7 @@ Partial Public Class frmNoConnection
         oProcess.StartInfo.UseShellExecute = False
         oProcess.StartInfo.Arguments = ""
         oProcess.Start()
+        oProcess.Dispose()
 
     End Sub
     Protected Overrides Sub OnLoadComplete(ByVal e As EventArgs)
