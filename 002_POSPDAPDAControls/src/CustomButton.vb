@@ -153,50 +153,42 @@ Public Class CustomButton
     ''' </summary>
     Protected Overrides Sub OnPaint(ByVal e As PaintEventArgs)
         Dim g As Graphics = e.Graphics
-        Dim SBrushBeezer As SolidBrush
-        Dim SBrushBody As SolidBrush
-        Dim SBrushLed As SolidBrush
-        Dim SBrushOff As SolidBrush
-        Dim pnBeezer As Pen
-        Dim pnBody As Pen
-        Dim fFontSize As Single
-        Dim fNewFont As Font
+        Dim SBrushButton As SolidBrush
+        Dim SBrushText As SolidBrush
+        Dim SBrushNumber As SolidBrush
+        Dim pnBorder As Pen
+        Dim fNumberFont As Font
 
 
         ' Any state other than Normal uses the pushed colours.
         If m_state = States.Normal Then
-            SBrushBeezer = New SolidBrush(NormalBtnColour)
-            SBrushBody = New SolidBrush(NormalBtnColour)
-            SBrushLed = New SolidBrush(NormalTxtColour)
-            SBrushOff = New SolidBrush(NormalTxtColour)
-            pnBeezer = New Pen(NormalTxtColour)
-            pnBody = New Pen(NormalTxtColour)
+            SBrushButton = New SolidBrush(NormalBtnColour)
+            SBrushText = New SolidBrush(NormalTxtColour)
+            SBrushNumber = New SolidBrush(NormalTxtColour)
+            pnBorder = New Pen(NormalTxtColour)
         Else
-            SBrushBeezer = New SolidBrush(PushedBtnColour)
-            SBrushBody = New SolidBrush(PushedBtnColour)
-            SBrushLed = New SolidBrush(PushedTxtColour)
-            SBrushOff = New SolidBrush(PushedTxtColour)
-            pnBeezer = New Pen(PushedTxtColour)
-            pnBody = New Pen(PushedTxtColour)
+            SBrushButton = New SolidBrush(PushedBtnColour)
+            SBrushText = New SolidBrush(PushedTxtColour)
+            SBrushNumber = New SolidBrush(PushedTxtColour)
+            pnBorder = New Pen(PushedTxtColour)
         End If
 
 
-        g.FillRectangle(SBrushBeezer, 0, 0, Width, Height)
+        g.FillRectangle(SBrushButton, 0, 0, Width, Height)
         ' Width - 1 and Height - 1 keep the one-pixel border inside the client area.
-        g.DrawRectangle(pnBeezer, 0, 0, Width - 1, Height - 1)
+        g.DrawRectangle(pnBorder, 0, 0, Width - 1, Height - 1)
 
         If Focused Then
-            g.FillRectangle(SBrushBeezer, 0, 0, Width, Height)
+            g.FillRectangle(SBrushButton, 0, 0, Width, Height)
             g.DrawRectangle(Pens.Red, 0, 0, Width - 1, Height - 1)
         Else
-            g.FillRectangle(SBrushBeezer, 0, 0, Width, Height)
-            g.DrawRectangle(pnBeezer, 0, 0, Width - 1, Height - 1)
+            g.FillRectangle(SBrushButton, 0, 0, Width, Height)
+            g.DrawRectangle(pnBorder, 0, 0, Width - 1, Height - 1)
         End If
 
-        fFontSize = m_Font.Size
         ' The number always uses regular generic serif at the caption's size, whatever caption
         ' font family is set.
-        fNewFont = New Font(FontFamily.GenericSerif, fFontSize, FontStyle.Regular)
+        fNumberFont = New Font(FontFamily.GenericSerif, m_Font.Size, FontStyle.Regular)
 
 
         Dim sNum As String = m_iButtonNumber.ToString
@@ -232,9 +224,9 @@ Public Class CustomButton
         Dim SF As New StringFormat
         ' A default StringFormat left-aligns each line within the block, so shorter lines are not
         ' centred on their own.
-        g.DrawString(Text, Me.Font, SBrushLed, fx, fy, SF)
+        g.DrawString(Text, Me.Font, SBrushText, fx, fy, SF)
 
-        NumSize = e.Graphics.MeasureString(sNum, fNewFont)
+        NumSize = e.Graphics.MeasureString(sNum, fNumberFont)
 
 
         Dim fNUMx, fNUMy As Single
@@ -252,16 +244,14 @@ Public Class CustomButton
         End If
 
         If m_bShowNumber Then
-            g.DrawString(sNum, fNewFont, SBrushOff, fNUMx, fNUMy)
+            g.DrawString(sNum, fNumberFont, SBrushNumber, fNUMx, fNUMy)
         End If
 
-        SBrushBeezer.Dispose()
-        SBrushBody.Dispose()
-        SBrushLed.Dispose()
-        SBrushOff.Dispose()
-        pnBeezer.Dispose()
-        pnBody.Dispose()
-        fNewFont.Dispose()
+        SBrushButton.Dispose()
+        SBrushText.Dispose()
+        SBrushNumber.Dispose()
+        pnBorder.Dispose()
+        fNumberFont.Dispose()
         SF.Dispose()
     End Sub
 
