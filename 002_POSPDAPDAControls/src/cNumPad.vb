@@ -107,9 +107,9 @@ Public Class cNumPad
         m_TxtBoxRef.ScrollToCaret()
         ' SimulateKeyPress is given no target, so the text box must take focus first. The caret is
         ' then moved to the end so the key is appended rather than inserted mid-text or typed over
-        ' a selection. The codes run from 96 for btn0 to 105 for btn9, one step per digit, and
-        ' each handler below follows the same pattern.
-        cExtraFunctions.SimulateKeyPress(Convert.ToByte(96))
+        ' a selection. The keys run from NumPad0 for btn0 to NumPad9 for btn9, and each handler
+        ' below follows the same pattern.
+        cExtraFunctions.SimulateKeyPress(Keys.NumPad0)
 
     End Sub
 
@@ -118,7 +118,7 @@ Public Class cNumPad
         m_TxtBoxRef.Focus()
         m_TxtBoxRef.SelectionStart = m_TxtBoxRef.TextLength
         m_TxtBoxRef.ScrollToCaret()
-        cExtraFunctions.SimulateKeyPress(Convert.ToByte(97))
+        cExtraFunctions.SimulateKeyPress(Keys.NumPad1)
 
     End Sub
 
@@ -127,7 +127,7 @@ Public Class cNumPad
         m_TxtBoxRef.Focus()
         m_TxtBoxRef.SelectionStart = m_TxtBoxRef.TextLength
         m_TxtBoxRef.ScrollToCaret()
-        cExtraFunctions.SimulateKeyPress(Convert.ToByte(98))
+        cExtraFunctions.SimulateKeyPress(Keys.NumPad2)
     End Sub
 
     ''handles the btn3 press event
@@ -135,7 +135,7 @@ Public Class cNumPad
         m_TxtBoxRef.Focus()
         m_TxtBoxRef.SelectionStart = m_TxtBoxRef.TextLength
         m_TxtBoxRef.ScrollToCaret()
-        cExtraFunctions.SimulateKeyPress(Convert.ToByte(99))
+        cExtraFunctions.SimulateKeyPress(Keys.NumPad3)
     End Sub
 
     ''handles the btn4 press event
@@ -143,7 +143,7 @@ Public Class cNumPad
         m_TxtBoxRef.Focus()
         m_TxtBoxRef.SelectionStart = m_TxtBoxRef.TextLength
         m_TxtBoxRef.ScrollToCaret()
-        cExtraFunctions.SimulateKeyPress(Convert.ToByte(100))
+        cExtraFunctions.SimulateKeyPress(Keys.NumPad4)
     End Sub
 
     ''handles the btn5 press event
@@ -151,7 +151,7 @@ Public Class cNumPad
         m_TxtBoxRef.Focus()
         m_TxtBoxRef.SelectionStart = m_TxtBoxRef.TextLength
         m_TxtBoxRef.ScrollToCaret()
-        cExtraFunctions.SimulateKeyPress(Convert.ToByte(101))
+        cExtraFunctions.SimulateKeyPress(Keys.NumPad5)
     End Sub
 
     ''handles the btn6 press event
@@ -159,7 +159,7 @@ Public Class cNumPad
         m_TxtBoxRef.Focus()
         m_TxtBoxRef.SelectionStart = m_TxtBoxRef.TextLength
         m_TxtBoxRef.ScrollToCaret()
-        cExtraFunctions.SimulateKeyPress(Convert.ToByte(102))
+        cExtraFunctions.SimulateKeyPress(Keys.NumPad6)
     End Sub
 
     ''handles the btn7 press event
@@ -167,7 +167,7 @@ Public Class cNumPad
         m_TxtBoxRef.Focus()
         m_TxtBoxRef.SelectionStart = m_TxtBoxRef.TextLength
         m_TxtBoxRef.ScrollToCaret()
-        cExtraFunctions.SimulateKeyPress(Convert.ToByte(103))
+        cExtraFunctions.SimulateKeyPress(Keys.NumPad7)
     End Sub
 
     ''handles the btn8 press event
@@ -175,7 +175,7 @@ Public Class cNumPad
         m_TxtBoxRef.Focus()
         m_TxtBoxRef.SelectionStart = m_TxtBoxRef.TextLength
         m_TxtBoxRef.ScrollToCaret()
-        cExtraFunctions.SimulateKeyPress(Convert.ToByte(104))
+        cExtraFunctions.SimulateKeyPress(Keys.NumPad8)
     End Sub
 
     ''handles the btn9 press event
@@ -183,7 +183,7 @@ Public Class cNumPad
         m_TxtBoxRef.Focus()
         m_TxtBoxRef.SelectionStart = m_TxtBoxRef.TextLength
         m_TxtBoxRef.ScrollToCaret()
-        cExtraFunctions.SimulateKeyPress(Convert.ToByte(105))
+        cExtraFunctions.SimulateKeyPress(Keys.NumPad9)
     End Sub
 
     ''handles the btnBack press event
@@ -209,9 +209,9 @@ Public Class cNumPad
         m_TxtBoxRef.Focus()
         m_TxtBoxRef.SelectionStart = m_TxtBoxRef.TextLength
         m_TxtBoxRef.ScrollToCaret()
-        ' The full stop is sent by its own code, which lies outside the 96 to 105 run used by the
-        ' digits.
-        cExtraFunctions.SimulateKeyPress(Convert.ToByte(&H6E))
+        ' The full stop is sent as the keypad's Decimal key, outside the NumPad0 to NumPad9 run
+        ' used by the digits.
+        cExtraFunctions.SimulateKeyPress(Keys.Decimal)
     End Sub
 
 #End Region
