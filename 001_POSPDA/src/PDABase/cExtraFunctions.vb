@@ -79,12 +79,12 @@ Public Shared Sub keybd_event( _
         Dim StatusCode As Boolean
         Dim FirstTime As Boolean
         Dim length As Integer
-        Dim lastCall As Integer
+        Dim lastError As Integer
 
-        Dim OffsetPreset As Integer
-        Dim DatasizePreset As Integer
-        Dim Offset2Preset As Integer
-        Dim Datasize2Preset As Integer
+        Dim PresetIDOffset As Integer
+        Dim PresetIDBytes As Integer
+        Dim PlatformIDOffset As Integer
+        Dim PlatformIDBytes As Integer
         Dim idx As Integer
 
         FirstTime = False
@@ -103,12 +103,12 @@ Public Shared Sub keybd_event( _
                 'We got it, so continue
                 '1 time through the loop is the usual case
             Else
-                lastCall = Marshal.GetLastWin32Error()
+                lastError = Marshal.GetLastWin32Error()
 
-                Select Case lastCall
+                Select Case lastError
                     Case ERROR_NOT_SUPPORTED
                         'OS doesn't support this feature
-                        Throw New NotSupportedException("IOCTL_HAL_GET_DEVICEID is not supported on this device", New Win32Exception(lastCall))
+                        Throw New NotSupportedException("IOCTL_HAL_GET_DEVICEID is not supported on this device", New Win32Exception(lastError))
                     Case ERROR_INSUFFICIENT_BUFFER
                         'buffer is not big enough.  Reallocate and try again
                         length = BitConverter.ToInt32(outData, 0)
@@ -117,27 +117,27 @@ Public Shared Sub keybd_event( _
                         System.BitConverter.GetBytes(length).CopyTo(outData, 0)
                     Case Else
                         'unexpected error
-                        Throw New Win32Exception(lastCall, "Unexpected error")
+                        Throw New Win32Exception(lastError, "Unexpected error")
                 End Select
             End If
         End While
 
 
-        OffsetPreset = BitConverter.ToInt32(outData, 4)
-        DatasizePreset = BitConverter.ToInt32(outData, 8)
-        Offset2Preset = BitConverter.ToInt32(outData, 12)
-        Datasize2Preset = BitConverter.ToInt32(outData, 16)
+        PresetIDOffset = BitConverter.ToInt32(outData, 4)
+        PresetIDBytes = BitConverter.ToInt32(outData, 8)
+        PlatformIDOffset = BitConverter.ToInt32(outData, 12)
+        PlatformIDBytes = BitConverter.ToInt32(outData, 16)
 
         Dim sDeviceID As New StringBuilder
 
-        For idx = OffsetPreset To OffsetPreset + DatasizePreset - 1
+        For idx = PresetIDOffset To PresetIDOffset + PresetIDBytes - 1
 
             sDeviceID.Append(String.Format("{0:X2}", outData(idx)))
         Next idx
 
         sDeviceID.Append("-")
 
-        For idx = Offset2Preset To Offset2Preset + Datasize2Preset - 1
+        For idx = PlatformIDOffset To PlatformIDOffset + PlatformIDBytes - 1
             sDeviceID.Append(String.Format("{0:X2}", outData(idx)))
         Next idx
 
@@ -222,8 +222,8 @@ Public Shared Sub keybd_event( _
     Public Shared Sub SimulateKeyPress(ByVal byteKeyChar As Byte)
 
 
-        KeyPress1(byteKeyChar)
-        KeyUp1(byteKeyChar)
+        KeyPress(byteKeyChar)
+        KeyUp(byteKeyChar)
 
     End Sub
 
@@ -298,7 +298,7 @@ Public Shared Sub keybd_event( _
         Dim sFile As PDAMainSvc.KeyValuePairSerializable
         Dim listValue As New List(Of PDAMainSvc.KeyValuePairSerializable)
         Dim aSrvListOfFiles As PDAMainSvc.KeyValuePairSerializable()
-        Dim sPDAListOfFiles As String
+        Dim sPDAFileHash As String
 
         Dim listReturn As New List(Of String)
 
@@ -318,8 +318,8 @@ Public Shared Sub keybd_event( _
 
             If File.Exists(getExeFullLoc(sFile.Key)) Then
                 Try
-                    sPDAListOfFiles = CalculateChecksum(getExeFullLoc(sFile.Key))
-                    If sPDAListOfFiles.Equals(sFile.Value) = False Then
+                    sPDAFileHash = CalculateChecksum(getExeFullLoc(sFile.Key))
+                    If sPDAFileHash.Equals(sFile.Value) = False Then
                         listReturn.Add(sFile.Key)
                     End If
                 Catch ex As Exception
@@ -440,18 +440,18 @@ Public Shared Sub keybd_event( _
 
     End Function
 
-    Private Shared Sub KeyDown1(ByVal KCC As Byte)
+    Private Shared Sub KeyDown(ByVal KCC As Byte)
 
         keybd_event(KCC, 0, KEYEVENTF_KEYPRESS, 0)
 
     End Sub
 
-    Private Shared Sub KeyPress1(ByVal KCC As Byte)
+    Private Shared Sub KeyPress(ByVal KCC As Byte)
         keybd_event(KCC, 0, KEYEVENTF_EXTENDEDKEY, 0)
 
     End Sub
 
-    Private Shared Sub KeyUp1(ByVal KCC As Byte)
+    Private Shared Sub KeyUp(ByVal KCC As Byte)
 
         keybd_event(KCC, 0, KEYEVENTF_KEYUP, 0)
 
