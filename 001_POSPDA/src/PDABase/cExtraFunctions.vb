@@ -71,13 +71,11 @@ Public Shared Sub keybd_event( _
 
     Public Shared Function GetDeviceID() As String
 
-        Dim ReturnString As String
         Dim outData() As Byte
         Dim bytesreturned As Integer
 
 
         Dim StatusCode As Boolean
-        Dim FirstTime As Boolean
         Dim length As Integer
         Dim lastError As Integer
 
@@ -86,8 +84,6 @@ Public Shared Sub keybd_event( _
         Dim PlatformIDOffset As Integer
         Dim PlatformIDBytes As Integer
         Dim idx As Integer
-
-        FirstTime = False
 
         outData = New Byte(19) {}
 
@@ -142,9 +138,7 @@ Public Shared Sub keybd_event( _
         Next idx
 
 
-        ReturnString = sDeviceID.ToString
-
-        Return ReturnString
+        Return sDeviceID.ToString
     End Function
 
     Private m_sService As String
@@ -177,9 +171,7 @@ Public Shared Sub keybd_event( _
     End Sub
     Public Shared Function GetDeviceName() As String
 
-        Dim sHostName As String
-        sHostName = System.Net.Dns.GetHostName()
-        Return sHostName
+        Return System.Net.Dns.GetHostName()
 
     End Function
     Public Shared Function getDirName(Optional ByVal sFolder As String = "") As String
@@ -243,8 +235,7 @@ Public Shared Sub keybd_event( _
 
         Using stream = File.OpenRead(sFilename)
             Dim hash As Byte() = m_Md5Hasher.ComputeHash(stream)
-            Dim s As String = BitConverter.ToString(hash)
-            Return s
+            Return BitConverter.ToString(hash)
         End Using
     End Function
     Sub ChangeServerName(ByVal psServer As String)
@@ -258,7 +249,7 @@ Public Shared Sub keybd_event( _
         Me.ResetMainService()
         Dim bReturn As Boolean = False
         Try
-            If m_PDAMainSvc Is Nothing = False Then
+            If m_PDAMainSvc IsNot Nothing Then
                 bReturn = Me.m_PDAMainSvc.CheckConnectivity()
             Else
                 bReturn = False
@@ -305,7 +296,7 @@ Public Shared Sub keybd_event( _
         aSrvListOfFiles = m_PDAMainSvc.GetUpdateFileList
 
 
-        If (aSrvListOfFiles) Is Nothing = False Then
+        If aSrvListOfFiles IsNot Nothing Then
             listValue.AddRange(aSrvListOfFiles)
         End If
 
@@ -352,7 +343,6 @@ Public Shared Sub keybd_event( _
 
             Dim FileContents As PDAMainSvc.FileTransferSerializable
 
-            Dim stream As New MemoryStream
             Dim byteArray As Byte()
 
             opStream = New FileStream(getExeFullLoc(sTempFile), FileMode.Create, FileAccess.ReadWrite)
@@ -365,7 +355,6 @@ Public Shared Sub keybd_event( _
 
             Dim fileLength As Integer
             fileLength = CInt(FileContents.FileSize)
-            ReDim byteArray((fileLength - 1))
             byteArray = FileContents.FileContents
             opStream.Write(byteArray, 0, fileLength)
 
@@ -465,7 +454,7 @@ Public Shared Sub keybd_event( _
 
 
             m_PDAMainSvc = New POSPDA.PDAMainSvc.MainService
-            m_PDAMainSvc.Url = "http://" & sServerName & ":26000/PDAWatcher/PDAMainSvc.asmx"
+            m_PDAMainSvc.Url = "http://" & sServerName & ":26000/PDAWatcher/" & Me.m_sService
 
         Catch ex As Exception
             m_PDAMainSvc = Nothing
