@@ -56,7 +56,7 @@ Public Class FrmBaseTests
         Using oForm As New TestForm
             oForm.Show()
             UI.Pump(3000)
-            Assert.NotNull(UI.Find(Of PictureBox)(oForm, "picWFi").Image)
+            Assert.NotNull(UI.Find(Of PictureBox)(oForm, "picWiFi").Image)
             Assert.Equal(55, UI.Find(Of ProgressBar)(oForm, "prgBatteryLife").Value)
 
             Dim sTitle As String = Nothing
@@ -144,7 +144,7 @@ Public Class FrmBaseTests
                                              sDecibels = UI.Find(Of Label)(f, "lblDecibels").Text
                                              UI.Find(Of Button)(f, "btnExit").PerformClick()
                                          End Sub)
-            Dim oPicture As PictureBox = UI.Find(Of PictureBox)(oForm, "picWFi")
+            Dim oPicture As PictureBox = UI.Find(Of PictureBox)(oForm, "picWiFi")
             GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(oPicture, New Object() {EventArgs.Empty})
             Assert.Equal("Good", sStrength)
             Assert.Equal("-72 dB", sDecibels)

@@ -25,7 +25,7 @@ Partial Class frmBase
         Me.pnlCommand = New System.Windows.Forms.Panel()
         Me.prgBatteryLife = New System.Windows.Forms.ProgressBar()
         Me.btnConfig = New System.Windows.Forms.Button()
-        Me.picWFi = New System.Windows.Forms.PictureBox()
+        Me.picWiFi = New System.Windows.Forms.PictureBox()
         Me.btnClose = New System.Windows.Forms.Button()
         Me.btnKeyboard = New System.Windows.Forms.Button()
         Me.lblTitle = New System.Windows.Forms.Label()
@@ -55,7 +55,7 @@ Partial Class frmBase
         Me.pnlCommand.BackColor = System.Drawing.Color.SteelBlue
         Me.pnlCommand.Controls.Add(Me.prgBatteryLife)
         Me.pnlCommand.Controls.Add(Me.btnConfig)
-        Me.pnlCommand.Controls.Add(Me.picWFi)
+        Me.pnlCommand.Controls.Add(Me.picWiFi)
         Me.pnlCommand.Controls.Add(Me.btnClose)
         Me.pnlCommand.Controls.Add(Me.btnKeyboard)
         Me.pnlCommand.Dock = System.Windows.Forms.DockStyle.Right
@@ -81,14 +81,14 @@ Partial Class frmBase
         Me.btnConfig.TabIndex = 3
         Me.btnConfig.Text = "S"
         '
-        'picWFi
+        'picWiFi
         '
-        Me.picWFi.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) _
+        Me.picWiFi.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) _
                     Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.picWFi.BackColor = System.Drawing.Color.SteelBlue
-        Me.picWFi.Location = New System.Drawing.Point(22, 0)
-        Me.picWFi.Name = "picWFi"
-        Me.picWFi.Size = New System.Drawing.Size(29, 22)
+        Me.picWiFi.BackColor = System.Drawing.Color.SteelBlue
+        Me.picWiFi.Location = New System.Drawing.Point(22, 0)
+        Me.picWiFi.Name = "picWiFi"
+        Me.picWiFi.Size = New System.Drawing.Size(29, 22)
         '
         'btnClose
         '
@@ -196,7 +196,7 @@ Partial Class frmBase
     Friend WithEvents lblLoading As System.Windows.Forms.Label
     Friend WithEvents btnKeyboard As System.Windows.Forms.Button
     Friend WithEvents pixBoxLogo As System.Windows.Forms.PictureBox
-    Friend WithEvents picWFi As System.Windows.Forms.PictureBox
+    Friend WithEvents picWiFi As System.Windows.Forms.PictureBox
     Friend WithEvents tmrWiFiCheck As System.Windows.Forms.Timer
     Friend WithEvents btnConfig As System.Windows.Forms.Button
     Friend WithEvents prgBatteryLife As System.Windows.Forms.ProgressBar

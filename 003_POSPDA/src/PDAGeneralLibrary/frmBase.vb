@@ -234,10 +234,9 @@ Public Class frmBase
     End Sub
 
     Protected Overrides Sub OnLoad(ByVal e As EventArgs)
-        Dim currentAppDomain As AppDomain = AppDomain.CurrentDomain
         ' Each form adds its own handler to the app domain's UnhandledException event while it
         ' is loaded, and removes it when it closes; a dialog shown again loads again.
-        AddHandler currentAppDomain.UnhandledException, AddressOf ErrorHandler
+        AddHandler AppDomain.CurrentDomain.UnhandledException, AddressOf ErrorHandler
 
         Me.WindowState = FormWindowState.Maximized
         Me.pnlLoading.Visible = True
@@ -419,8 +418,8 @@ Public Class frmBase
         If (m_imgWiFiImages.ContainsKey(pstWifiSigStrength) = True) Then
 
             Try
-                Me.picWFi.Image = m_imgWiFiImages.Item(pstWifiSigStrength)
-                Me.picWFi.Refresh()
+                Me.picWiFi.Image = m_imgWiFiImages.Item(pstWifiSigStrength)
+                Me.picWiFi.Refresh()
             Catch ex As Exception
 
             End Try
@@ -479,7 +478,7 @@ Public Class frmBase
     End Sub
 
 
-    Private Sub picWFi_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles picWFi.Click
+    Private Sub picWFi_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles picWiFi.Click
         DisplayLiveInfo()
     End Sub
 
