@@ -11,7 +11,7 @@ Public Class frmProgramManager
     ''' <summary>
     ''' Stays empty until Close is clicked.
     ''' </summary>
-    Private m_sPDAPRogramSetting As String = ""
+    Private m_sPDAProgramSetting As String = ""
 #End Region
 
 #Region " Construction "
@@ -54,7 +54,7 @@ Public Class frmProgramManager
                     sProgramName = oArraySetting(0)
                     ' Only an exact upper-case "TRUE" ticks the box. Any other value, including
                     ' "True", clears it, although names are matched in any case.
-                    bProgramStatus = IIf(oArraySetting(1) = "TRUE", True, False)
+                    bProgramStatus = (oArraySetting(1) = "TRUE")
 
                     ' Unknown names are ignored. Boxes missing from the string keep their designer
                     ' state: Stock Spot and Min Max unticked, the rest ticked.
@@ -66,7 +66,7 @@ Public Class frmProgramManager
                         Case "PRICEUPDATER_PROGRAM"
                             Me.chkPriceUpdaterProgram.Checked = bProgramStatus
                         Case "INVOICECHECKOFF_PROGRAM"
-                            Me.chkInvoiceCheckOffPogram.Checked = bProgramStatus
+                            Me.chkInvoiceCheckOffProgram.Checked = bProgramStatus
                         Case "ORDERCHECKOFF_PROGRAM"
                             Me.chkOrderCheckOffProgram.Checked = bProgramStatus
                         Case "STOCKSPOT_PROGRAM"
@@ -95,11 +95,11 @@ Public Class frmProgramManager
     End Property
     Public Property sPDAProgramSetting() As String
         Get
-            Return Me.m_sPDAPRogramSetting
+            Return Me.m_sPDAProgramSetting
         End Get
 
         Set(ByVal Value As String)
-            Me.m_sPDAPRogramSetting = Value
+            Me.m_sPDAProgramSetting = Value
         End Set
     End Property
 #End Region
@@ -131,22 +131,22 @@ Public Class frmProgramManager
         Dim bVisible As Boolean
         Dim sProgram As String
 
-        m_sPDAPRogramSetting = ""
+        m_sPDAProgramSetting = ""
         For i = 0 To m_lstPrograms.Count - 1
             cDetails = m_lstPrograms.Item(i)
             sProgram = cDetails.sPrograms
             bVisible = cDetails.bVisible
 
-            If m_sPDAPRogramSetting = "" Then
+            If m_sPDAProgramSetting = "" Then
                 ' Boolean.ToString gives "True", which is upper-cased to match the loader, for
                 ' example "STOCKTAKE_PROGRAM=TRUE;ITEMLIST_PROGRAM=FALSE".
-                m_sPDAPRogramSetting = sProgram.ToUpper & "=" & bVisible.ToString.ToUpper
+                m_sPDAProgramSetting = sProgram.ToUpper & "=" & bVisible.ToString.ToUpper
             Else
-                m_sPDAPRogramSetting = m_sPDAPRogramSetting & ";" & sProgram.ToUpper & "=" & bVisible.ToString.ToUpper
+                m_sPDAProgramSetting = m_sPDAProgramSetting & ";" & sProgram.ToUpper & "=" & bVisible.ToString.ToUpper
             End If
         Next
 
-        m_cXtraFunction.SetPDAProgramSetting(m_sPDAPRogramSetting)
+        m_cXtraFunction.SetPDAProgramSetting(m_sPDAProgramSetting)
 
         System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.Default
     End Sub

@@ -27,7 +27,7 @@ Partial Class frmProgramManager
         Me.chkMinMaxProgram = New System.Windows.Forms.CheckBox
         Me.chkStockSpotProgram = New System.Windows.Forms.CheckBox
         Me.chkOrderCheckOffProgram = New System.Windows.Forms.CheckBox
-        Me.chkInvoiceCheckOffPogram = New System.Windows.Forms.CheckBox
+        Me.chkInvoiceCheckOffProgram = New System.Windows.Forms.CheckBox
         Me.chkItemListProgram = New System.Windows.Forms.CheckBox
         Me.chkPriceUpdaterProgram = New System.Windows.Forms.CheckBox
         Me.chkStocktakeProgram = New System.Windows.Forms.CheckBox
@@ -72,7 +72,7 @@ Partial Class frmProgramManager
         Me.Panel1.Controls.Add(Me.chkMinMaxProgram)
         Me.Panel1.Controls.Add(Me.chkStockSpotProgram)
         Me.Panel1.Controls.Add(Me.chkOrderCheckOffProgram)
-        Me.Panel1.Controls.Add(Me.chkInvoiceCheckOffPogram)
+        Me.Panel1.Controls.Add(Me.chkInvoiceCheckOffProgram)
         Me.Panel1.Controls.Add(Me.chkItemListProgram)
         Me.Panel1.Controls.Add(Me.chkPriceUpdaterProgram)
         Me.Panel1.Controls.Add(Me.chkStocktakeProgram)
@@ -109,16 +109,16 @@ Partial Class frmProgramManager
         Me.chkOrderCheckOffProgram.Tag = "ORDERCHECKOFF_PROGRAM"
         Me.chkOrderCheckOffProgram.Text = "Order Check-Off Program"
         '
-        'chkInvoiceCheckOffPogram
+        'chkInvoiceCheckOffProgram
         '
-        Me.chkInvoiceCheckOffPogram.Checked = True
-        Me.chkInvoiceCheckOffPogram.CheckState = System.Windows.Forms.CheckState.Checked
-        Me.chkInvoiceCheckOffPogram.Location = New System.Drawing.Point(10, 88)
-        Me.chkInvoiceCheckOffPogram.Name = "chkInvoiceCheckOffPogram"
-        Me.chkInvoiceCheckOffPogram.Size = New System.Drawing.Size(194, 20)
-        Me.chkInvoiceCheckOffPogram.TabIndex = 3
-        Me.chkInvoiceCheckOffPogram.Tag = "INVOICECHECKOFF_PROGRAM"
-        Me.chkInvoiceCheckOffPogram.Text = "Invoice Check-Off Program"
+        Me.chkInvoiceCheckOffProgram.Checked = True
+        Me.chkInvoiceCheckOffProgram.CheckState = System.Windows.Forms.CheckState.Checked
+        Me.chkInvoiceCheckOffProgram.Location = New System.Drawing.Point(10, 88)
+        Me.chkInvoiceCheckOffProgram.Name = "chkInvoiceCheckOffProgram"
+        Me.chkInvoiceCheckOffProgram.Size = New System.Drawing.Size(194, 20)
+        Me.chkInvoiceCheckOffProgram.TabIndex = 3
+        Me.chkInvoiceCheckOffProgram.Tag = "INVOICECHECKOFF_PROGRAM"
+        Me.chkInvoiceCheckOffProgram.Text = "Invoice Check-Off Program"
         '
         'chkItemListProgram
         '
@@ -180,7 +180,7 @@ Partial Class frmProgramManager
     Friend WithEvents chkMinMaxProgram As System.Windows.Forms.CheckBox
     Friend WithEvents chkStockSpotProgram As System.Windows.Forms.CheckBox
     Friend WithEvents chkOrderCheckOffProgram As System.Windows.Forms.CheckBox
-    Friend WithEvents chkInvoiceCheckOffPogram As System.Windows.Forms.CheckBox
+    Friend WithEvents chkInvoiceCheckOffProgram As System.Windows.Forms.CheckBox
     Friend WithEvents chkItemListProgram As System.Windows.Forms.CheckBox
     Friend WithEvents chkPriceUpdaterProgram As System.Windows.Forms.CheckBox
 End Class
