@@ -7,8 +7,6 @@ Public Class cNetworking
     ''' </summary>
     Public Function GetWifiSignalStrength() As OpenNETCF.Net.NetworkInformation.StrengthType
 
-        Dim iConnectionCounter As Integer = 0
-
         Try
 
             Dim theNICList As OpenNETCF.Net.NetworkInformation.NetworkInterface() _
@@ -47,15 +45,15 @@ Public Class cNetworking
                 End If
             Next
 
-            ' Falls back to 1 when no up interface yields a strength, and 1 is also the value
-            ' returned after a logged error.
-            Return 1
+            ' Falls back to NoSignal when no up interface yields a strength, and NoSignal is also
+            ' the value returned after a logged error.
+            Return OpenNETCF.Net.NetworkInformation.StrengthType.NoSignal
 
         Catch ex As Exception
 
             frmException.WriteErrorToLog(PDABase.cExtraFunctions.GetDeviceName, "cNetworking", ex)
         
-            Return 1
+            Return OpenNETCF.Net.NetworkInformation.StrengthType.NoSignal
 
         End Try
 
@@ -63,8 +61,6 @@ Public Class cNetworking
     End Function
 
     Public Function GetWifiSignalStrengthDB() As Integer
-
-        Dim iConnectionCounter As Integer = 0
 
         Try
 
