@@ -132,9 +132,9 @@ Public Class cUserCheck
             ElseIf iReply = ServerCommsResult.NoConnection Then
                 'No connection to the server, so exit..
 
-                Dim DialogResult As System.Windows.Forms.DialogResult = MessageBoxes.ShowYesNo("Cannot Connect To Server," & vbCrLf & "Open Settings? (Yes)," & vbCrLf & "Close (No)", "", System.Windows.Forms.HorizontalAlignment.Center)
+                Dim eAnswer As System.Windows.Forms.DialogResult = MessageBoxes.ShowYesNo("Cannot Connect To Server," & vbCrLf & "Open Settings? (Yes)," & vbCrLf & "Close (No)", "", System.Windows.Forms.HorizontalAlignment.Center)
 
-                If DialogResult = System.Windows.Forms.DialogResult.Yes Then
+                If eAnswer = System.Windows.Forms.DialogResult.Yes Then
 
                     ' Reruns Startup under the settings program name with login forced, which
                     ' rereads the server name and rebuilds the service URL, then calls
@@ -219,9 +219,7 @@ Public Class cUserCheck
             m_PDAMainSvc = New PDAMainSvc.MainService
             m_PDAMainSvc.Url = "http://" & m_sServerName & ":26000/PDAWatcher/" & m_sService
 
-            Dim cLocDetails As PDAMainSvc.cLocationDetail = m_PDAMainSvc.GetLocationDetail()
-
-            Return cLocDetails
+            Return m_PDAMainSvc.GetLocationDetail()
 
         Catch ex As Exception
 
