@@ -189,8 +189,8 @@ Public Class WebReferenceWrapper
                                     ' The response must derive from this service's base response
                                     ' class. A response that does not is treated like any other
                                     ' error, and the request is sent again.
-                                    Dim oBaseResponce As POSPDA.PDAInvoiceCheckOffSvc.cBaseResponseClass = oRet
-                                    bLoggedIn = oBaseResponce.bLoggedIn
+                                    Dim oBaseResponse As POSPDA.PDAInvoiceCheckOffSvc.cBaseResponseClass = oRet
+                                    bLoggedIn = oBaseResponse.bLoggedIn
                                     ' A logged-out response opens the login check on the calling
                                     ' form, then repaints and refocuses that form before the
                                     ' request is resent.
@@ -210,7 +210,7 @@ Public Class WebReferenceWrapper
                                     End If
                                     ' This runs for every response, logged in or not, unless the
                                     ' user chose exit, so it moves the version-check counter forward.
-                                    CheckVersion(oBaseResponce.iVersion)
+                                    CheckVersion(oBaseResponse.iVersion)
                                 End If
                                 oSvc.Dispose()
                                 oSvc = Nothing
@@ -257,8 +257,8 @@ Public Class WebReferenceWrapper
                                 End If
                                 Cursor.Current = Cursors.Default
                                 If oRet IsNot Nothing Then
-                                    Dim oBaseResponce As POSPDA.PDAItemListSvc.cBaseResponseClass = oRet
-                                    bLoggedIn = oBaseResponce.bLoggedIn
+                                    Dim oBaseResponse As POSPDA.PDAItemListSvc.cBaseResponseClass = oRet
+                                    bLoggedIn = oBaseResponse.bLoggedIn
                                     If bLoggedIn = False Then
                                         Dim oUserCheck As New cUserCheck(pRefForm.Text, pRefForm, True)
                                         oUserCheck.CheckUserLoggedIn()
@@ -271,7 +271,7 @@ Public Class WebReferenceWrapper
                                             Exit Do
                                         End If
                                     End If
-                                    CheckVersion(oBaseResponce.iVersion)
+                                    CheckVersion(oBaseResponse.iVersion)
                                 End If
                                 oSvc.Dispose()
                                 oSvc = Nothing
@@ -310,8 +310,8 @@ Public Class WebReferenceWrapper
                                 End If
                                 Cursor.Current = Cursors.Default
                                 If oRet IsNot Nothing Then
-                                    Dim oBaseResponce As POSPDA.PDAOrderCheckOffSvc.cBaseResponseClass = oRet
-                                    bLoggedIn = oBaseResponce.bLoggedIn
+                                    Dim oBaseResponse As POSPDA.PDAOrderCheckOffSvc.cBaseResponseClass = oRet
+                                    bLoggedIn = oBaseResponse.bLoggedIn
                                     If bLoggedIn = False Then
                                         Dim oUserCheck As New cUserCheck(pRefForm.Text, pRefForm, True)
                                         oUserCheck.CheckUserLoggedIn()
@@ -324,7 +324,7 @@ Public Class WebReferenceWrapper
                                             Exit Do
                                         End If
                                     End If
-                                    CheckVersion(oBaseResponce.iVersion)
+                                    CheckVersion(oBaseResponse.iVersion)
                                 End If
                                 oSvc.Dispose()
                                 oSvc = Nothing
@@ -359,8 +359,8 @@ Public Class WebReferenceWrapper
                                 End If
                                 Cursor.Current = Cursors.Default
                                 If oRet IsNot Nothing Then
-                                    Dim oBaseResponce As POSPDA.PDAPriceUpdateSvc.cBaseResponseClass = oRet
-                                    bLoggedIn = oBaseResponce.bLoggedIn
+                                    Dim oBaseResponse As POSPDA.PDAPriceUpdateSvc.cBaseResponseClass = oRet
+                                    bLoggedIn = oBaseResponse.bLoggedIn
                                     If bLoggedIn = False Then
                                         Dim oUserCheck As New cUserCheck(pRefForm.Text, pRefForm, True)
                                         oUserCheck.CheckUserLoggedIn()
@@ -373,7 +373,7 @@ Public Class WebReferenceWrapper
                                             Exit Do
                                         End If
                                     End If
-                                    CheckVersion(oBaseResponce.iVersion)
+                                    CheckVersion(oBaseResponse.iVersion)
                                 End If
                                 oSvc.Dispose()
                                 oSvc = Nothing
@@ -410,8 +410,8 @@ Public Class WebReferenceWrapper
                                 End If
                                 Cursor.Current = Cursors.Default
                                 If oRet IsNot Nothing Then
-                                    Dim oBaseResponce As POSPDA.PDAStocktakeSvc.cBaseResponseClass = oRet
-                                    bLoggedIn = oBaseResponce.bLoggedIn
+                                    Dim oBaseResponse As POSPDA.PDAStocktakeSvc.cBaseResponseClass = oRet
+                                    bLoggedIn = oBaseResponse.bLoggedIn
                                     If bLoggedIn = False Then
                                         Dim oUserCheck As New cUserCheck(pRefForm.Text, pRefForm, True)
                                         oUserCheck.CheckUserLoggedIn()
@@ -424,7 +424,7 @@ Public Class WebReferenceWrapper
                                             Exit Do
                                         End If
                                     End If
-                                    CheckVersion(oBaseResponce.iVersion)
+                                    CheckVersion(oBaseResponse.iVersion)
                                 End If
                                 oSvc.Dispose()
                                 oSvc = Nothing
@@ -459,8 +459,8 @@ Public Class WebReferenceWrapper
                                 End If
                                 Cursor.Current = Cursors.Default
                                 If oRet IsNot Nothing Then
-                                    Dim oBaseResponce As POSPDA.PDAStockSpotSvc.cBaseResponseClass = oRet
-                                    bLoggedIn = oBaseResponce.bLoggedIn
+                                    Dim oBaseResponse As POSPDA.PDAStockSpotSvc.cBaseResponseClass = oRet
+                                    bLoggedIn = oBaseResponse.bLoggedIn
                                     If bLoggedIn = False Then
                                         Dim oUserCheck As New cUserCheck(pRefForm.Text, pRefForm, True)
                                         oUserCheck.CheckUserLoggedIn()
@@ -473,7 +473,7 @@ Public Class WebReferenceWrapper
                                             Exit Do
                                         End If
                                     End If
-                                    CheckVersion(oBaseResponce.iVersion)
+                                    CheckVersion(oBaseResponse.iVersion)
                                 End If
                                 oSvc.Dispose()
                                 oSvc = Nothing
@@ -506,8 +506,8 @@ Public Class WebReferenceWrapper
                                 End If
                                 Cursor.Current = Cursors.Default
                                 If oRet IsNot Nothing Then
-                                    Dim oBaseResponce As POSPDA.PDAMinMaxSvc.cBaseResponseClass = oRet
-                                    bLoggedIn = oBaseResponce.bLoggedIn
+                                    Dim oBaseResponse As POSPDA.PDAMinMaxSvc.cBaseResponseClass = oRet
+                                    bLoggedIn = oBaseResponse.bLoggedIn
                                     If bLoggedIn = False Then
                                         Dim oUserCheck As New cUserCheck(pRefForm.Text, pRefForm, True)
                                         oUserCheck.CheckUserLoggedIn()
@@ -520,7 +520,7 @@ Public Class WebReferenceWrapper
                                             Exit Do
                                         End If
                                     End If
-                                    CheckVersion(oBaseResponce.iVersion)
+                                    CheckVersion(oBaseResponse.iVersion)
                                 End If
                                 oSvc.Dispose()
                                 oSvc = Nothing
@@ -552,8 +552,7 @@ Public Class WebReferenceWrapper
                             bRetry = False
                             ' ex.ToString includes the inner exception type, message and stack
                             ' trace, so the caller sees the full cause inside the new message.
-                            Dim sError As String = "Unexpected Connection Error Occured: " & vbCrLf & ex.ToString
-                            Throw New Exception(sError)
+                            Throw New Exception("Unexpected Connection Error Occured: " & vbCrLf & ex.ToString)
                         Else
                             bRetry = True
                         End If
@@ -585,9 +584,7 @@ Public Class WebReferenceWrapper
         ' A Nothing result here means no service matched the request's namespace or no response
         ' was obtained. The caller gets an exception instead of Nothing.
         If oRet Is Nothing Then
-            Dim sError As String = "Unexpected Connection Error Occured"
-
-            Throw New Exception(sError)
+            Throw New Exception("Unexpected Connection Error Occured")
 
         End If
         Return oRet
