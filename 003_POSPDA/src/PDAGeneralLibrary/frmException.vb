@@ -44,7 +44,7 @@ Public Class frmException
     End Sub
 
     Private Sub UploadLogs()
-        Dim XX As New cExtraFunctions()
+        Dim oExtraFunctions As New cExtraFunctions()
         Dim sLogDirName As String
         Dim sLogDirOnNetwork As String
         Dim iMaxLoops As Integer
@@ -58,7 +58,7 @@ Public Class frmException
             ' Each file gets up to three tries (0 To 2). Only a successful upload deletes it, so
             ' failed files stay and are sent after the next crash.
             For i As Integer = 0 To iMaxLoops
-                If XX.UploadFile(sFile, sLogDirOnNetwork) = True Then
+                If oExtraFunctions.UploadFile(sFile, sLogDirOnNetwork) = True Then
                     IO.File.Delete(sFile)
                     Exit For
                 End If
