@@ -94,7 +94,7 @@ Public Class cGeneralFormFunctions
             e.Handled = True
         End If
 
-        If e.KeyChar = Convert.ToChar(13) Then
+        If e.KeyChar = ControlChars.Cr Then
             e.Handled = True
             RaiseEvent EnterEvent()
         End If
@@ -105,7 +105,7 @@ Public Class cGeneralFormFunctions
             e.Handled = True
         End If
 
-        If e.KeyChar = Convert.ToChar(13) Then
+        If e.KeyChar = ControlChars.Cr Then
             e.Handled = True
             RaiseEvent EnterEvent()
         End If
@@ -123,7 +123,7 @@ Public Class cGeneralFormFunctions
             e.Handled = True
         End If
 
-        If e.KeyChar = Convert.ToChar(13) Then
+        If e.KeyChar = ControlChars.Cr Then
             e.Handled = True
             RaiseEvent EnterEvent()
         End If
@@ -132,7 +132,7 @@ Public Class cGeneralFormFunctions
 
     Public Sub IntegerOnlyKeyPress(ByRef e As KeyPressEventArgs, Optional ByRef DefaultEnterButton As Button = Nothing)
 
-        If e.KeyChar = Convert.ToChar(13) Then
+        If e.KeyChar = ControlChars.Cr Then
             e.Handled = True
             RaiseEvent EnterEvent()
         ElseIf Not (Char.IsDigit(e.KeyChar) Or Char.IsControl(e.KeyChar)) Then
@@ -154,7 +154,7 @@ Public Class cGeneralFormFunctions
 
     Public Sub NormalKeyPress(ByRef e As KeyPressEventArgs)
 
-        If e.KeyChar = Convert.ToChar(13) Then
+        If e.KeyChar = ControlChars.Cr Then
             e.Handled = True
             RaiseEvent EnterEvent()
         End If
@@ -167,9 +167,7 @@ Public Class cGeneralFormFunctions
 
     Public Shared Function EnableStocktakeSetting() As Boolean
 
-        Dim bEnableStocktake As Boolean
-
-        Return bEnableStocktake
+        Return False
     End Function
 
 #End Region
