@@ -33,7 +33,7 @@ Public Class frmProgramManager
             ' only rebuilt from the ticks on Close.
             For Each oControl As Control In Me.Panel1.Controls
                 Dim oCheckBox As CheckBox = CType(oControl, CheckBox)
-                If oCheckBox Is Nothing = False Then
+                If oCheckBox IsNot Nothing Then
                     cDetails = New tProgramDetails()
                     cDetails.sPrograms = oCheckBox.Tag.ToString()
                     cDetails.bVisible = True
